@@ -192,8 +192,9 @@ salir_sin:
         txtTel1.Text = ""
         txtTel2.Text = ""
         TxtFax.Text = ""
-        ' The date resets to the current time instead of being left empty.
-        fechaProp.Text = Now
+        ' The date resets to the current time instead of being left empty. Value takes it as a date,
+        ' where Mono's Text setter parses only the picker's short date format.
+        fechaProp.Value = Now
         txtNomEmp.Focus()
     End Sub
     Private Sub val_contenido()

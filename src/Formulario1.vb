@@ -18,7 +18,15 @@ Public Class Formulario1
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
+        ' Mono only prints an exception that a form's Load or a menu's handler lets through, where
+        ' Windows shows its message, such as that of a missing database; this shows it here too.
+        RemoveHandler Application.ThreadException, AddressOf MostrarExcepcion
+        AddHandler Application.ThreadException, AddressOf MostrarExcepcion
 
+    End Sub
+
+    Private Shared Sub MostrarExcepcion(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
+        MsgBox(e.Exception.Message, MsgBoxStyle.Exclamation, "Mensaje del Sistema:")
     End Sub
 
     ''' <summary>

@@ -5,7 +5,6 @@
 Imports System.Collections.Generic
 Imports System.Data.Common
 Imports System.IO
-Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.OleDb
@@ -65,14 +64,10 @@ Namespace Global.System.Data.OleDb
             Dim Sentencia As String = Texto
             If CommandType = CommandType.StoredProcedure Then Sentencia = ConsultaGuardada()
             Using Cmd As New SqliteCommand(Sentencia, Conexion.Sqlite)
-                ' Jet binds by position: the first value added goes to ?1, and so on; values
-                ' beyond the query's parameters are left unused.
-                Dim Usados As Integer = 0
-                For Each Numero As Match In Regex.Matches(Sentencia, "\?(\d+)")
-                    Usados = Math.Max(Usados, CInt(Numero.Groups(1).Value))
-                Next
-                For k As Integer = 1 To Math.Min(Usados, Parameters.Valores.Count)
-                    Cmd.Parameters.AddWithValue("?" & k, Parameters.Valores(k - 1))
+                ' Jet binds by position: the first value added goes to ?1, and so on; Mono.Data.Sqlite
+                ' leaves unused the values beyond the query's parameters.
+                For k As Integer = 1 To Parameters.Valores.Count
+                    Cmd.Parameters.AddWithValue(k.ToString(), Parameters.Valores(k - 1))
                 Next
                 Return Cmd.ExecuteNonQuery()
             End Using

@@ -31,4 +31,48 @@ Public Class MenuTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AboutBoxShowsTheAssemblyInfo()
+        Using Principal As New Formulario1
+            Principal.MenuItem27.PerformClick()
+            Dim Acerca As AboutBox1 = Application.OpenForms.OfType(Of AboutBox1)().Single()
+            Dim Info As New ApplicationServices.AssemblyInfo(GetType(Formulario1).Assembly)
+            Assert.Equal("Sistema de Precio Único", Info.Title)
+            Assert.Equal("About " & Info.Title, Acerca.Text)
+            Assert.Equal(Info.ProductName, Acerca.LabelProductName.Text)
+            Assert.Equal("Version " & Info.Version.ToString, Acerca.LabelVersion.Text)
+            Assert.Equal(Info.Copyright, Acerca.LabelCopyright.Text)
+            Assert.Equal(Info.CompanyName, Acerca.LabelCompanyName.Text)
+            Assert.Equal(Info.Description, Acerca.TextBoxDescription.Text)
+            Acerca.OKButton.PerformClick()
+            Assert.Empty(Application.OpenForms.OfType(Of AboutBox1)())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SplashScreenShowsTitleVersionCopyrightAndClosesOnClick()
+        Dim Info As New ApplicationServices.AssemblyInfo(GetType(Formulario1).Assembly)
+        Using Principal As New Formulario1
+            Hacer(Sub() Principal.MenuItem14.PerformClick(),
+                  Sub(f)
+                      Dim Presentacion As SplashScreen1 = f
+                      Assert.Equal(Info.Title, Presentacion.ApplicationTitle.Text)
+                      Assert.Equal("Versión " & Info.Version.ToString, Presentacion.Version.Text)
+                      Assert.Equal(Info.Copyright, Presentacion.Copyright.Text)
+                      GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Presentacion, {EventArgs.Empty})
+                      Assert.False(Presentacion.Visible)
+                  End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SalirClosesTheProgramsWindows()
+        Dim Principal As New Formulario1
+        Principal.Show()
+        Principal.MenuItem27.PerformClick()
+        Principal.MenuItem4.PerformClick()
+        Application.DoEvents()
+        Assert.Empty(Application.OpenForms.OfType(Of Form)().Where(Function(f) f.Visible))
+    End Sub
+
 End Class

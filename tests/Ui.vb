@@ -28,6 +28,17 @@ Public Module Ui
         Return Carpeta
     End Function
 
+    ''' <summary>Reads the rows of a query from Prec_Unico.mdb in the current folder.</summary>
+    Public Function Filas(ByVal consulta As String) As DataRow()
+        Dim Tabla As New DataTable
+        Using Cn As New SqliteConnection("Data Source=Prec_Unico.mdb")
+            Using Da As New SqliteDataAdapter(consulta, Cn)
+                Da.Fill(Tabla)
+            End Using
+        End Using
+        Return Tabla.Select()
+    End Function
+
     ''' <summary>
     ''' Runs accion. Each form that then opens modally on top goes, in turn, to the next of pasos,
     ''' which must close it; each message box has its text added to Mensajes and is closed.
@@ -56,12 +67,17 @@ Public Module Ui
                     Fallo = New InvalidOperationException("Ventana inesperada: " & Ventana.Text)
                     Ventana.Close()
                 Else
-                    Try
-                        Pendientes.Dequeue()(Ventana)
-                    Catch ex As Exception
-                        Fallo = ex
-                        Ventana.Close()
-                    End Try
+                    ' The step runs after the tick, since the timer does not tick again inside its
+                    ' own handler, and a step's click may open a message box.
+                    Dim Paso As Action(Of Form) = Pendientes.Dequeue()
+                    Ventana.BeginInvoke(Sub()
+                                            Try
+                                                Paso(Ventana)
+                                            Catch ex As Exception
+                                                Fallo = ex
+                                                Ventana.Close()
+                                            End Try
+                                        End Sub)
                 End If
             End Sub
         Reloj.Start()

@@ -119,6 +119,7 @@ Partial Public Class Empleados
 
         EjecutarConsulta("08EliminarPrecio")
         datagridcant = datagridcant - 1
+        If datagridcant < 0 Then datagridcant = 0
         MsgBox("Registro Eliminado Satisfactoriamente")
         Blanquear()
         CargarDataGrid()

@@ -45,7 +45,7 @@ Public Module Ui
     ''' </summary>
     Public Sub Hacer(ByVal accion As Action, ByVal ParamArray pasos() As Action(Of Form))
         Dim Pendientes As New Queue(Of Action(Of Form))(pasos)
-        Dim Vistos As New HashSet(Of Form)
+        Dim Vistos As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim Fallo As Exception = Nothing
         Dim Inicio As DateTime = DateTime.Now
         Dim Reloj As New Timer With {.Interval = 50}

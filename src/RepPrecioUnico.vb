@@ -2,6 +2,13 @@ Imports System.Data.OleDb
 
 Partial Public Class RepPrecioUnico
 
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+    End Sub
+
     Dim Cnn As OleDbConnection
     Dim ds As DataSet
     Dim da As OleDbDataAdapter

@@ -1,6 +1,6 @@
 Public Class DatosTests
 
-    Private Shared Sub LlenarEmpresa(ByVal Datos As AccesoaDatos, ByVal nombre As String)
+    Friend Shared Sub LlenarEmpresa(ByVal Datos As AccesoaDatos, ByVal nombre As String)
         Datos.txtNomEmp.Text = nombre
         Datos.txtRuc.Text = "8-123-456"
         Datos.txtDigVer.Text = "12"

@@ -75,43 +75,48 @@ Public Class Formulario1
         Dim j As String = Format(s, "dd")
         Dim i As String = Format(s, "MM")
         Dim h As String = Format(s, "yyyy")
-        Dim k As String = Format(s, "hh")
+        Dim k As String = Format(s, "HH")
         Dim l As String = Format(s, "mm")
         Dim m As String = Format(s, "ss")
-        ' x is 14 digits: dd(2) + MM(2) + yyyy(4) + hh(2) + mm(2) + ss(2). "hh" is the 12-hour
-        ' clock, so afternoon hours appear as 01 to 12. The stamped file name is "290001" plus
+        ' x is 14 digits: dd(2) + MM(2) + yyyy(4) + HH(2) + mm(2) + ss(2). "HH" is the 24-hour
+        ' clock, so afternoon hours appear as 12 to 23. The stamped file name is "290001" plus
         ' these 14 digits plus ".PMACSS".
         Dim x As String = j & i & h & k & l & m
 
-        ' This clears stamped exports only under the fixed c:\SistemaPrecioUnico tree. The writes
-        ' below use relative paths that resolve against the current directory, so old files are
-        ' removed only when the two locations coincide.
-        For Each t As String In My.Computer.FileSystem.GetFiles("c:\SistemaPrecioUnico", FileIO.SearchOption.SearchAllSubDirectories, "*.PMACSS")
-            My.Computer.FileSystem.DeleteFile(t)
-        Next
+        ' This clears stamped exports only under the fixed c:\SistemaPrecioUnico tree, when it exists.
+        ' The writes below use relative paths that resolve against the current directory, so old
+        ' files are removed only when the two locations coincide.
+        If My.Computer.FileSystem.DirectoryExists("c:\SistemaPrecioUnico") Then
+            For Each t As String In My.Computer.FileSystem.GetFiles("c:\SistemaPrecioUnico", FileIO.SearchOption.SearchAllSubDirectories, "*.PMACSS")
+                My.Computer.FileSystem.DeleteFile(t)
+            Next
+        End If
 
 
 
-        'Carga_patronos
-        CargarDataGrid_patronos()
-        ' If Fill failed, ds is an empty new DataSet and an empty dataset document is still
-        ' written. If Conectar threw, nothing catches the exception in this handler and no files
-        ' are written.
-        ds.WriteXml("290001" & x & ".PMACSS")
-        ds.WriteXml("290001.xml")
-        ' WriteXml writes XML whatever the extension, so this .xls file holds the same XML content
-        ' as the .xml file beside it.
-        ds.WriteXml("290001.xls")
+        Try
+            'Carga_patronos
+            CargarDataGrid_patronos()
+            ' If Fill failed, ds is an empty new DataSet and an empty dataset document is still
+            ' written. If Conectar threw, the Catch below shows its message and no files are written.
+            ds.WriteXml("290001" & x & ".PMACSS")
+            ds.WriteXml("290001.xml")
+            ' WriteXml writes XML whatever the extension, so this .xls file holds the same XML content
+            ' as the .xml file beside it.
+            ds.WriteXml("290001.xls")
 
-        'Carga_trabajadores
-        CargarDataGrid_trabajadores()
+            'Carga_trabajadores
+            CargarDataGrid_trabajadores()
 
 
-        ds.WriteXml("290003" & x & ".PMACSS")
-        ds.WriteXml("290003.xml")
-        ds.WriteXml("290003.xls")
+            ds.WriteXml("290003" & x & ".PMACSS")
+            ds.WriteXml("290003.xml")
+            ds.WriteXml("290003.xls")
 
-        MsgBox("Carga Finalizada... Proceda a ingresar la unidad extraible para pasar la carga.")
+            MsgBox("Carga Finalizada... Proceda a ingresar la unidad extraible para pasar la carga.")
+        Catch ex As Exception
+            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Mensaje del Sistema:")
+        End Try
 
 
     End Sub
@@ -127,15 +132,15 @@ Public Class Formulario1
         'PROCESO PARA LA UNIDAD B
         Try
 
-            ' This sweeps the whole drive, every subfolder, and deletes every .xml file, not only
-            ' the ones this tool wrote. The .xls and .mdb loops below do the same.
-            For Each t As String In My.Computer.FileSystem.GetFiles("B:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            ' This deletes, at the drive's root only, the .xml copies that an earlier run left there.
+            ' The .xls and .mdb loops below do the same for their copies.
+            For Each t As String In My.Computer.FileSystem.GetFiles("B:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t)
             Next
-            For Each v As String In My.Computer.FileSystem.GetFiles("B:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v As String In My.Computer.FileSystem.GetFiles("B:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v)
             Next
-            For Each X8 As String In My.Computer.FileSystem.GetFiles("B:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X8 As String In My.Computer.FileSystem.GetFiles("B:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X8)
             Next
 
@@ -161,13 +166,13 @@ Public Class Formulario1
 
         Try
 
-            For Each t1 As String In My.Computer.FileSystem.GetFiles("D:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            For Each t1 As String In My.Computer.FileSystem.GetFiles("D:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t1)
             Next
-            For Each v1 As String In My.Computer.FileSystem.GetFiles("D:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v1 As String In My.Computer.FileSystem.GetFiles("D:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v1)
             Next
-            For Each X9 As String In My.Computer.FileSystem.GetFiles("D:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X9 As String In My.Computer.FileSystem.GetFiles("D:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X9)
             Next
 
@@ -187,13 +192,13 @@ Public Class Formulario1
         'PROCESO PARA LA UNIDAD E
         Try
 
-            For Each t2 As String In My.Computer.FileSystem.GetFiles("E:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            For Each t2 As String In My.Computer.FileSystem.GetFiles("E:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t2)
             Next
-            For Each v2 As String In My.Computer.FileSystem.GetFiles("E:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v2 As String In My.Computer.FileSystem.GetFiles("E:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v2)
             Next
-            For Each X2 As String In My.Computer.FileSystem.GetFiles("E:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X2 As String In My.Computer.FileSystem.GetFiles("E:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X2)
             Next
 
@@ -213,13 +218,13 @@ Public Class Formulario1
         'PROCESO PARA LA UNIDAD F
         Try
 
-            For Each t3 As String In My.Computer.FileSystem.GetFiles("F:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            For Each t3 As String In My.Computer.FileSystem.GetFiles("F:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t3)
             Next
-            For Each v3 As String In My.Computer.FileSystem.GetFiles("F:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v3 As String In My.Computer.FileSystem.GetFiles("F:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v3)
             Next
-            For Each X3 As String In My.Computer.FileSystem.GetFiles("F:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X3 As String In My.Computer.FileSystem.GetFiles("F:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X3)
             Next
 
@@ -239,13 +244,13 @@ Public Class Formulario1
         'PROCESO PARA LA UNIDAD G
         Try
 
-            For Each t4 As String In My.Computer.FileSystem.GetFiles("G:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            For Each t4 As String In My.Computer.FileSystem.GetFiles("G:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t4)
             Next
-            For Each v4 As String In My.Computer.FileSystem.GetFiles("G:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v4 As String In My.Computer.FileSystem.GetFiles("G:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v4)
             Next
-            For Each X4 As String In My.Computer.FileSystem.GetFiles("G:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X4 As String In My.Computer.FileSystem.GetFiles("G:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X4)
             Next
 
@@ -265,13 +270,13 @@ Public Class Formulario1
         'PROCESO PARA LA UNIDAD H
         Try
 
-            For Each t5 As String In My.Computer.FileSystem.GetFiles("H:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            For Each t5 As String In My.Computer.FileSystem.GetFiles("H:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t5)
             Next
-            For Each v5 As String In My.Computer.FileSystem.GetFiles("H:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v5 As String In My.Computer.FileSystem.GetFiles("H:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v5)
             Next
-            For Each X5 As String In My.Computer.FileSystem.GetFiles("H:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X5 As String In My.Computer.FileSystem.GetFiles("H:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X5)
             Next
 
@@ -291,13 +296,13 @@ Public Class Formulario1
         'PROCESO PARA LA UNIDAD I
         Try
 
-            For Each t6 As String In My.Computer.FileSystem.GetFiles("I:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            For Each t6 As String In My.Computer.FileSystem.GetFiles("I:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t6)
             Next
-            For Each v6 As String In My.Computer.FileSystem.GetFiles("I:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v6 As String In My.Computer.FileSystem.GetFiles("I:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v6)
             Next
-            For Each X6 As String In My.Computer.FileSystem.GetFiles("I:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X6 As String In My.Computer.FileSystem.GetFiles("I:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X6)
             Next
 
@@ -317,13 +322,13 @@ Public Class Formulario1
         'PROCESO PARA LA UNIDAD J
         Try
 
-            For Each t7 As String In My.Computer.FileSystem.GetFiles("J:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            For Each t7 As String In My.Computer.FileSystem.GetFiles("J:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t7)
             Next
-            For Each v7 As String In My.Computer.FileSystem.GetFiles("J:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v7 As String In My.Computer.FileSystem.GetFiles("J:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v7)
             Next
-            For Each X7 As String In My.Computer.FileSystem.GetFiles("J:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X7 As String In My.Computer.FileSystem.GetFiles("J:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X7)
             Next
 
@@ -343,13 +348,13 @@ Public Class Formulario1
         'PROCESO PARA LA UNIDAD K
         Try
 
-            For Each t8 As String In My.Computer.FileSystem.GetFiles("K:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            For Each t8 As String In My.Computer.FileSystem.GetFiles("K:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t8)
             Next
-            For Each v8 As String In My.Computer.FileSystem.GetFiles("K:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v8 As String In My.Computer.FileSystem.GetFiles("K:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v8)
             Next
-            For Each X8 As String In My.Computer.FileSystem.GetFiles("K:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X8 As String In My.Computer.FileSystem.GetFiles("K:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X8)
             Next
 
@@ -368,13 +373,13 @@ Public Class Formulario1
         'PROCESO PARA LA UNIDAD L
         Try
 
-            For Each t9 As String In My.Computer.FileSystem.GetFiles("L:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            For Each t9 As String In My.Computer.FileSystem.GetFiles("L:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t9)
             Next
-            For Each v9 As String In My.Computer.FileSystem.GetFiles("L:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v9 As String In My.Computer.FileSystem.GetFiles("L:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v9)
             Next
-            For Each X9 As String In My.Computer.FileSystem.GetFiles("L:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X9 As String In My.Computer.FileSystem.GetFiles("L:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X9)
             Next
 
@@ -394,13 +399,13 @@ Public Class Formulario1
         'PROCESO PARA LA UNIDAD M
         Try
 
-            For Each t12 As String In My.Computer.FileSystem.GetFiles("M:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            For Each t12 As String In My.Computer.FileSystem.GetFiles("M:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t12)
             Next
-            For Each v12 As String In My.Computer.FileSystem.GetFiles("M:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v12 As String In My.Computer.FileSystem.GetFiles("M:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v12)
             Next
-            For Each X12 As String In My.Computer.FileSystem.GetFiles("M:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X12 As String In My.Computer.FileSystem.GetFiles("M:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X12)
             Next
 
@@ -420,13 +425,13 @@ Public Class Formulario1
         'PROCESO PARA LA UNIDAD N
         Try
 
-            For Each t10 As String In My.Computer.FileSystem.GetFiles("N:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xml")
+            For Each t10 As String In My.Computer.FileSystem.GetFiles("N:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xml", "290003.xml")
                 My.Computer.FileSystem.DeleteFile(t10)
             Next
-            For Each v10 As String In My.Computer.FileSystem.GetFiles("N:\", FileIO.SearchOption.SearchAllSubDirectories, "*.xls")
+            For Each v10 As String In My.Computer.FileSystem.GetFiles("N:\", FileIO.SearchOption.SearchTopLevelOnly, "290001.xls", "290003.xls")
                 My.Computer.FileSystem.DeleteFile(v10)
             Next
-            For Each X10 As String In My.Computer.FileSystem.GetFiles("N:\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For Each X10 As String In My.Computer.FileSystem.GetFiles("N:\", FileIO.SearchOption.SearchTopLevelOnly, "Prec_Unico.mdb")
                 My.Computer.FileSystem.DeleteFile(X10)
             Next
 

@@ -62,9 +62,19 @@ Public Class ExportTests
     End Sub
 
     <Fact>
+    Public Sub ExportWithoutDatabaseSaysSoAndWritesNothing()
+        NuevaCarpeta(False)
+        Using Principal As New Formulario1
+            Hacer(Sub() Principal.MenuItem8.PerformClick())
+        End Using
+        Assert.Equal({"No existe una Base de Datos en la raiz Llamada Prec_Unico.mdb, debe instalar el programa nuevamente."}, Mensajes)
+        Assert.Empty(Directory.GetFiles("."))
+    End Sub
+
+    <Fact>
     Public Sub CopyFindsNoDriveThenCopiesTheFiveFilesToE()
+        ' No c:\SistemaPrecioUnico here: the export runs without it.
         NuevaCarpeta()
-        Directory.CreateDirectory("c:\SistemaPrecioUnico")
         Using Principal As New Formulario1
             Capturar(Principal)
             Hacer(Sub() Principal.MenuItem8.PerformClick())
@@ -73,7 +83,10 @@ Public Class ExportTests
             Assert.Equal(2, Mensajes.Count)
             Assert.StartsWith("No se ha detectado unidad extraible", Mensajes(1))
             Mensajes.Clear()
-            Directory.CreateDirectory("E:\")
+            ' The drive holds other files of these kinds, which the copy leaves alone.
+            Directory.CreateDirectory(Path.Combine("E:\", "Respaldo"))
+            File.WriteAllText(Path.Combine("E:\", "Respaldo", "datos.xml"), "")
+            File.WriteAllText(Path.Combine("E:\", "notas.xls"), "")
             Hacer(Sub() Principal.MenuItem5.PerformClick())
         End Using
         Assert.StartsWith("Recuerda que debes insertar una unidad extraible", Mensajes(0))
@@ -81,6 +94,8 @@ Public Class ExportTests
         For Each Archivo As String In {"290001.xml", "290003.xml", "290001.xls", "290003.xls", "Prec_Unico.mdb"}
             Assert.Equal(File.ReadAllBytes(Archivo), File.ReadAllBytes("E:\" & Archivo))
         Next
+        Assert.True(File.Exists(Path.Combine("E:\", "Respaldo", "datos.xml")))
+        Assert.True(File.Exists(Path.Combine("E:\", "notas.xls")))
     End Sub
 
 End Class

@@ -39,9 +39,11 @@ Public Class AccesoaDatos
         ' Update or Delete.
         cmd.CommandType = CommandType.StoredProcedure
         CargarParametros(cmd.Parameters)
-        cmd.ExecuteNonQuery()
-
-        Desconectar()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            Desconectar()
+        End Try
     End Sub
     ''' <summary>
     ''' Jet OLE DB matches parameters by position, not by name, so the order of these

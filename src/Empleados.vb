@@ -42,8 +42,11 @@ Partial Public Class Empleados
         ' NombreConsulta is the name of a saved query in the database, not SQL text.
         cmd.CommandType = CommandType.StoredProcedure
         CargarParametros(cmd.Parameters)
-        cmd.ExecuteNonQuery()
-        Desconectar()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            Desconectar()
+        End Try
     End Sub
     Private Sub CargarParametros(ByRef Parametros As OleDbParameterCollection)
         'Se agregan los paràmetros a las consultas que los requieran
@@ -94,8 +97,8 @@ Partial Public Class Empleados
                 EjecutarConsulta("07AgregarPrecio")
                 MsgBox("Registro Guardado Satisfactoriamente")
                 CargarDataGrid()
-                val_contenido()
                 datagridcant = 0
+                val_contenido()
             Catch ex As Exception
                 ' Every failure of the insert is reported as a line-number problem.
                 MsgBox("Error al agregar registro, debe verificar el número del renglon registrado", MsgBoxStyle.Critical, "Estado de la base de datos")
@@ -110,8 +113,8 @@ Partial Public Class Empleados
             EjecutarConsulta("09ModificarPrecio")
             MsgBox("Registro Actualizado Satisfactoriamente")
             CargarDataGrid()
-            val_contenido()
             datagridcant = 0
+            val_contenido()
         End If
     End Sub
 
@@ -223,8 +226,8 @@ Partial Public Class Empleados
         rc = True
         'PRECAUCION, ES NECESARIO CORROBORAR QUE EL VALOR SEA NUMERICO
         ErrorProvider1.Clear()
-        If Not IsNumeric(txtRenglon.Text) Or Trim(txtRenglon.Text) = "" Then
-            ErrorProvider1.SetError(txtRenglon, "Debe asignar un Número de renglón")
+        If Not IsNumeric(txtRenglon.Text) Or Trim(txtRenglon.Text) = "" Or Len(txtRenglon.Text) > 3 Then
+            ErrorProvider1.SetError(txtRenglon, "Debe asignar un Número de renglón de hasta 3 dígitos")
         ElseIf Not IsNumeric(ValPrecio.Text) Or Trim(ValPrecio.Text) = "" Then
             ErrorProvider1.SetError(ValPrecio, "Debe asignar un valor Precio")
         ElseIf Len(txtCodigo.Text) > 50 Or Trim(txtCodigo.Text) = "" Then

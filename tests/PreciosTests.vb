@@ -77,7 +77,7 @@ Public Class PreciosTests
     End Sub
 
     <Fact>
-    Public Sub RepeatedRenglonIsRefusedAndBadPriceIsMarked()
+    Public Sub RepeatedRenglonIsRefusedAndBadPriceOrLongRenglonIsMarked()
         NuevaCarpeta()
         Using Principal As New Formulario1
             Hacer(Sub() Principal.MenuItem2.PerformClick(),
@@ -91,6 +91,9 @@ Public Class PreciosTests
                       LlenarRenglon(Precios, "6", "doce")
                       Precios.btnAgregar.PerformClick()
                       Assert.Equal("Debe asignar un valor Precio", Precios.ErrorProvider1.GetError(Precios.ValPrecio))
+                      LlenarRenglon(Precios, "1234", "2")
+                      Precios.btnAgregar.PerformClick()
+                      Assert.Equal("Debe asignar un Número de renglón de hasta 3 dígitos", Precios.ErrorProvider1.GetError(Precios.txtRenglon))
                       Precios.btnCerrar.PerformClick()
                   End Sub)
         End Using

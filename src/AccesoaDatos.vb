@@ -202,7 +202,7 @@ salir_sin:
     Private Sub val_contenido()
         Dim num_de_regs As Integer
 
-        num_de_regs = Convert.ToString(ds.Tables(0).Rows.Count)
+        num_de_regs = ds.Tables(0).Rows.Count
 
         ' With no rows only Save is enabled. With rows only Update and Delete are enabled, and
         ' row 0 is shown.

@@ -60,7 +60,7 @@ Partial Public Class Empleados
             .AddWithValue("Paramp4", Mid(txtLab.Text, 1, 250))
             .AddWithValue("Paramp5", Mid(txtPresentacion.Text, 1, 250))
             .AddWithValue("Paramp6", Mid(txtNomComercial.Text, 1, 250))
-            .AddWithValue("Paramp7", Mid(Convert.ToString(Format(Convert.ToDouble(ValPrecio.Text), "######0.00000000")), 1, 25))
+            .AddWithValue("Paramp7", Mid(Format(Convert.ToDouble(ValPrecio.Text), "######0.00000000"), 1, 25))
             .AddWithValue("Paramp8", Mid(txtClasePrecio.Text, 1, 250))
         End With
     End Sub
@@ -155,8 +155,7 @@ Partial Public Class Empleados
     Private Sub btnUltRegistro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUltRegistro.Click
         Dim CU As Integer
         datagridcant = datagridcant + 1
-        ' The count goes through a string and back to Integer by implicit conversion.
-        CU = Convert.ToString(ds.Tables(0).Rows.Count)
+        CU = ds.Tables(0).Rows.Count
         If CU - 1 < datagridcant Then datagridcant = CU - 1
         val_contenido()
     End Sub
@@ -201,7 +200,7 @@ Partial Public Class Empleados
     ''' </summary>
     Private Sub val_contenido()
         Dim CU As Integer
-        CU = Convert.ToString(ds.Tables(0).Rows.Count)
+        CU = ds.Tables(0).Rows.Count
 
         If CU = 0 Then
             Blanquear()

@@ -51,7 +51,7 @@ Public Class Formulario1
             Frm.ShowDialog()
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Mensaje del Sistema:")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Mensaje del Sistema:")
         End Try
 
 
@@ -63,7 +63,7 @@ Public Class Formulario1
         Try
             Frm.ShowDialog()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Mensaje del Sistema:")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Mensaje del Sistema:")
         End Try
 
     End Sub
@@ -115,7 +115,7 @@ Public Class Formulario1
 
             MsgBox("Carga Finalizada... Proceda a ingresar la unidad extraible para pasar la carga.")
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Mensaje del Sistema:")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Mensaje del Sistema:")
         End Try
 
 
@@ -526,8 +526,8 @@ Public Class Formulario1
         Cnn.Close()
     End Sub
     Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
-        ' RES is a String that starts as "0". The comparisons below convert it back to a number.
-        Dim RES As String = 0
+        ' RES becomes 1 once a location has started the calculator.
+        Dim RES As Integer = 0
 
         Try
             ' Shell throws when the executable is not at this path, which leaves RES at 0 so the
@@ -575,7 +575,7 @@ Public Class Formulario1
     Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click
         ' The same fallback pattern as the calculator handler: each failed Shell leaves RES1 at 0
         ' and moves on to the next path.
-        Dim RES1 As String = 0
+        Dim RES1 As Integer = 0
         Try
             Shell("C:\Windows\system32\notepad.exe", AppWinStyle.NormalFocus)
             RES1 = 1

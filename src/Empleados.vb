@@ -21,8 +21,6 @@ Partial Public Class Empleados
     Private ConectionString As String
     Private rc As Boolean
     Private datagridcant As Integer
-    Private a1 As String
-    Private a3 As String
 
     Private Sub Empleados_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

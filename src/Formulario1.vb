@@ -71,17 +71,17 @@ Public Class Formulario1
 
         ' Now is read once so that all six parts come from the same instant. Formatting a fresh
         ' Now for each part could straddle a second or minute rollover.
-        Dim s As DateTime = DateTime.Now
-        Dim j As String = Format(s, "dd")
-        Dim i As String = Format(s, "MM")
-        Dim h As String = Format(s, "yyyy")
-        Dim k As String = Format(s, "HH")
-        Dim l As String = Format(s, "mm")
-        Dim m As String = Format(s, "ss")
-        ' x is 14 digits: dd(2) + MM(2) + yyyy(4) + HH(2) + mm(2) + ss(2). "HH" is the 24-hour
+        Dim ahora As DateTime = DateTime.Now
+        Dim dia As String = Format(ahora, "dd")
+        Dim mes As String = Format(ahora, "MM")
+        Dim anio As String = Format(ahora, "yyyy")
+        Dim hora As String = Format(ahora, "HH")
+        Dim minuto As String = Format(ahora, "mm")
+        Dim segundo As String = Format(ahora, "ss")
+        ' marca is 14 digits: dd(2) + MM(2) + yyyy(4) + HH(2) + mm(2) + ss(2). "HH" is the 24-hour
         ' clock, so afternoon hours appear as 12 to 23. The stamped file name is "290001" plus
         ' these 14 digits plus ".PMACSS".
-        Dim x As String = j & i & h & k & l & m
+        Dim marca As String = dia & mes & anio & hora & minuto & segundo
 
         ' This clears stamped exports only under the fixed c:\SistemaPrecioUnico tree, when it exists.
         ' The writes below use relative paths that resolve against the current directory, so old
@@ -95,21 +95,21 @@ Public Class Formulario1
 
 
         Try
-            'Carga_patronos
-            CargarDataGrid_patronos()
+            'Carga_empresas
+            CargarDataGrid_empresas()
             ' If Fill failed, ds is an empty new DataSet and an empty dataset document is still
             ' written. If Conectar threw, the Catch below shows its message and no files are written.
-            ds.WriteXml("290001" & x & ".PMACSS")
+            ds.WriteXml("290001" & marca & ".PMACSS")
             ds.WriteXml("290001.xml")
             ' WriteXml writes XML whatever the extension, so this .xls file holds the same XML content
             ' as the .xml file beside it.
             ds.WriteXml("290001.xls")
 
-            'Carga_trabajadores
-            CargarDataGrid_trabajadores()
+            'Carga_precios
+            CargarDataGrid_precios()
 
 
-            ds.WriteXml("290003" & x & ".PMACSS")
+            ds.WriteXml("290003" & marca & ".PMACSS")
             ds.WriteXml("290003.xml")
             ds.WriteXml("290003.xls")
 
@@ -463,7 +463,7 @@ Public Class Formulario1
     ''' <summary>
     ''' Loads db_01_Empresas into a fresh ds. The result reaches callers only through the ds field.
     ''' </summary>
-    Sub CargarDataGrid_patronos()
+    Sub CargarDataGrid_empresas()
 
         ' Conectar is called outside the Try, so an open failure propagates to the caller before
         ' ds is replaced. Desconectar therefore only runs after a successful open.
@@ -485,7 +485,7 @@ Public Class Formulario1
         End Try
 
     End Sub
-    Sub CargarDataGrid_trabajadores()
+    Sub CargarDataGrid_precios()
 
         Conectar()
         ds = New DataSet()
